@@ -53,11 +53,11 @@ Public Class md5_shared
     Public Shared Function md5_calc(ByVal file_name As String) As Object
         Dim md5Provider As System.Security.Cryptography.MD5 = System.Security.Cryptography.MD5.Create()
         Dim hash As Byte()
-        Dim iniFile As System.IO.FileStream = System.IO.File.OpenRead(file_name)
-        iniFile.Position = 0
-        hash = md5Provider.ComputeHash(iniFile)
+        Dim fileStream As System.IO.FileStream = System.IO.File.OpenRead(file_name)
+        fileStream.Position = 0
+        hash = md5Provider.ComputeHash(fileStream)
         Dim filememhash As Object = PrintByteArray(hash)
-        iniFile.Close()
+        fileStream.Close()
         Return filememhash
     End Function
     Public Shared Function PrintByteArray(array As Byte()) As Object
