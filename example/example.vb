@@ -5,10 +5,8 @@ Module example
             Console.WriteLine("usage: example FILE CHECKSUM [FILE CHECKSUM]...")
             Return
         End If
-        Dim profile As New object_mcupdate_profile
         Dim mods As New List(Of object_mcupdate_mod)
         For i As Integer = 0 To args.Length - 2 Step 2
-            profile.mod_list.Add(args(i))
             mods.Add(New object_mcupdate_mod With {.name_file = args(i), .checksum_md5 = args(i + 1)})
         Next
         For Each entry As object_mcupdate_mod In mods
